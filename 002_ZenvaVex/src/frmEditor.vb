@@ -18,12 +18,12 @@ Public Class frmEditor
             txtText.Text = objRow.Cells(1).Value.ToString.Trim
             txtWidth.Text = objRow.Cells(2).Value.ToString.Trim
 
-            ' These strings must match the ones mfnc_strAlignment writes, including "TopLef". An
+            ' These strings must match the ones mfnc_strAlignment writes. An
             ' unmatched value leaves the designer default, optNotSet, checked.
             Select Case objRow.Cells(3).Value.ToString.Trim
                 Case "NotSet"
                     optNotSet.Checked = True
-                Case "TopLef"
+                Case "TopLeft"
                     optTopLeft.Checked = True
                 Case "TopCenter"
                     optTopCenter.Checked = True
@@ -238,7 +238,7 @@ Public Class frmEditor
             Case optNotSet.Checked
                 strAlign = "NotSet"
             Case optTopLeft.Checked
-                strAlign = "TopLef"
+                strAlign = "TopLeft"
             Case optTopCenter.Checked
                 strAlign = "TopCenter"
             Case optTopRight.Checked
