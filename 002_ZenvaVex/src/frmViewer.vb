@@ -16,11 +16,12 @@ Public Class frmViewer
         objDataTable.Columns.Add("colName")
         objDataTable.Columns.Add("colText")
         objDataTable.Columns.Add("colWidth")
-        objDataTable.Columns.Add("colVisible")
-        objDataTable.Columns.Add("colReadOnly")
-        objDataTable.Columns.Add("colResizable")
-        objDataTable.Columns.Add("colSortMode")
         objDataTable.Columns.Add("colAlignment")
+        ' The flags are typed Boolean so that the grid's check boxes get True or False, not text.
+        objDataTable.Columns.Add("colVisible", GetType(Boolean))
+        objDataTable.Columns.Add("colReadOnly", GetType(Boolean))
+        objDataTable.Columns.Add("colResizable", GetType(Boolean))
+        objDataTable.Columns.Add("colSortMode", GetType(Boolean))
 
         Try
             Dim xmlDocument As XDocument = XDocument.Load(strFileName)
