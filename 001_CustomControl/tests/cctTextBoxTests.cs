@@ -4,6 +4,9 @@ using System.Reflection;
 using System.Windows.Forms;
 using Xunit;
 
+// The forms share one display and the grid tests build controls too, so the tests run one at a time.
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
+
 namespace ZenvaVex.CustomControl.Tests
 {
     public class cctTextBoxTests
