@@ -39,11 +39,11 @@ Module Ui
                 End Sub)
     End Function
 
-    ''' <summary>Answers the next message box with Yes and keeps its text.</summary>
-    Sub AnswerYes(Optional shown As List(Of String) = Nothing)
+    ''' <summary>Answers the next message box with Yes and adds its caption to shown.</summary>
+    Sub AnswerYes(shown As List(Of String))
         OnModal(Function(f) f.GetType().Name = "MessageBoxForm",
                 Sub(f)
-                    shown?.Add(f.Text)
+                    shown.Add(f.Text)
                     f.DialogResult = DialogResult.Yes
                 End Sub)
     End Sub
