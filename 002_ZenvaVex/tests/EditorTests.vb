@@ -29,9 +29,7 @@ Public Class EditorTests
         Dim path As String = Layout(Entry("colA", "Code", "60", "MiddleRight", "1111"),
                                     Entry("colB", "Name", "150", "TopLeft", "1010"))
         Dim form As frmViewer = Viewer(path)
-        Press(form, "cmdSelect")
-        Grid(form).ClearSelection()
-        Grid(form).Rows(1).Selected = True
+        ListAndSelect(form, 1)
         Dim opened As New List(Of Object)
         Dim shown As New List(Of String)
 

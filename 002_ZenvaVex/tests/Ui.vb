@@ -78,6 +78,13 @@ Module Ui
         Return form
     End Function
 
+    ''' <summary>Lists the chosen file with 抽出 and selects one row, as a click on it does.</summary>
+    Sub ListAndSelect(form As Form, row As Integer)
+        Press(form, "cmdSelect")
+        Grid(form).ClearSelection()
+        Grid(form).Rows(row).Selected = True
+    End Sub
+
     Function Grid(form As Form) As DataGridView
         Return Ctl(Of DataGridView)(form, "DataGridView1")
     End Function

@@ -30,9 +30,7 @@ Public Class ViewerTests
         Dim path As String = Layout(Entry("colA", "Code", "60", "TopLeft", "1111"),
                                     Entry("colB", "Name", "150", "NotSet", "1111"))
         Dim form As frmViewer = Viewer(path)
-        Press(form, "cmdSelect")
-        Grid(form).ClearSelection()
-        Grid(form).Rows(1).Selected = True
+        ListAndSelect(form, 1)
 
         Dim shown As New List(Of String)
         AnswerYes(shown)
