@@ -280,7 +280,7 @@ Public Class frmViewer
     ''' <remarks></remarks>
     Private Sub cmdDelete_Click(sender As Object, e As System.EventArgs) Handles cmdDelete.Click
 
-        If Me.DataGridView1.RowCount > 0 Then
+        If Me.DataGridView1.SelectedRows.Count > 0 Then
 
             Dim strBuff As String = ""
             Dim strColName As String = Me.DataGridView1.SelectedRows.Item(0).Cells(0).Value.ToString.Trim

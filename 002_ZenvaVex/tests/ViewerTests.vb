@@ -30,6 +30,10 @@ Public Class ViewerTests
         Dim path As String = Layout(Entry("colA", "Code", "60", "TopLeft", "1111"),
                                     Entry("colB", "Name", "150", "NotSet", "1111"))
         Dim form As frmViewer = Viewer(path)
+        ' With rows listed but none selected, delete asks nothing and removes nothing.
+        Press(form, "cmdSelect")
+        Grid(form).ClearSelection()
+        Press(form, "cmdDelete")
         ListAndSelect(form, 1)
 
         Dim shown As New List(Of String)
