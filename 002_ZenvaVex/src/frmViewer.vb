@@ -26,13 +26,13 @@ Public Class frmViewer
         Try
             Dim xmlDocument As XDocument = XDocument.Load(strFileName)
             ' VB Like is used with "*" on both sides, so an empty filter box matches every entry.
-            ' Characters such as ?, # and [ typed into a filter act as Like pattern characters.
+            ' The characters [, ? and # typed into a filter are put in brackets, so they match themselves.
             ' Both conditions are always evaluated because this is And, not AndAlso.
             Dim objOrderBy As IOrderedEnumerable(Of XElement) = _
                 From element In xmlDocument.Descendants(cstr_XmlMain) _
                     Where _
-                        element.Element(cstr_colName).Value Like "*" & Me.txtName.Text.Trim & "*" _
-                        And element.Element(cstr_colText).Value Like "*" & Me.txtText.Text.Trim & "*" _
+                        element.Element(cstr_colName).Value Like "*" & Me.txtName.Text.Trim.Replace("[", "[[]").Replace("?", "[?]").Replace("#", "[#]") & "*" _
+                        And element.Element(cstr_colText).Value Like "*" & Me.txtText.Text.Trim.Replace("[", "[[]").Replace("?", "[?]").Replace("#", "[#]") & "*" _
                         Order By element.Element(cstr_colName).Value
 
             For Each element As XElement In objOrderBy
