@@ -76,10 +76,10 @@ namespace ZenvaVex.CustomControl
                 foreach (var c in vDocSub)
                 {
                     var vRow = objReturn.NewRow();
-                    vRow[0] = c.Element("colName").Value.ToString().Trim();
-                    vRow[1] = c.Element("colText").Value.ToString().Trim();
-                    vRow[2] = c.Element("colWidth").Value.ToString().Trim();
-                    vRow[3] = c.Element("colAlignment").Value.ToString().Trim();
+                    vRow[0] = c.Element("colName").Value.Trim();
+                    vRow[1] = c.Element("colText").Value.Trim();
+                    vRow[2] = c.Element("colWidth").Value.Trim();
+                    vRow[3] = c.Element("colAlignment").Value.Trim();
                     // The table columns are untyped strings, so the bool is stored as "True" or
                     // "False". Conversions.ToBoolean turns it back into a bool when the flag is
                     // applied.
@@ -91,7 +91,7 @@ namespace ZenvaVex.CustomControl
                 }
 
             }
-            catch (Exception ex)
+            catch (Exception)
             {
                 // Null signals a failed load. The caller treats it the same as an empty file and
                 // applies nothing.
@@ -110,13 +110,13 @@ namespace ZenvaVex.CustomControl
                 // A flag is true when the trimmed text is non-empty and not exactly "0". For
                 // example, "1", "false" and "no" all give true, while "", "  " and " 0 " give
                 // false.
-                if ((strValue.ToString().Trim().Length > 0) && (Operators.CompareString(strValue.ToString().Trim(), "0", false) != 0))
+                if ((strValue.Trim().Length > 0) && (strValue.Trim() != "0"))
                 {
                     blnReturn = true;
                 }
 
             }
-            catch (Exception ex)
+            catch (Exception)
             {
             }
 
@@ -142,126 +142,116 @@ namespace ZenvaVex.CustomControl
 
                     if ((vTable != null) && (vTable.Rows.Count > 0))
                     {
-                        int vCol = default(int);
-                        int vRow = default(int);
+                        for (int vCol = 0; vCol < ColumnCount; vCol++)
                         {
-                            var withBlock = this;
-                            // ColumnCount is already known to be positive here, so the checked
-                            // subtraction cannot underflow.
-                            int loopTo = checked(withBlock.ColumnCount - 1);
-                            for (vCol = 0; vCol <= loopTo; vCol++)
+                            for (int vRow = 0; vRow < vTable.Rows.Count; vRow++)
                             {
-                                int loopTo1 = checked(vTable.Rows.Count - 1);
-                                for (vRow = 0; vRow <= loopTo1; vRow++)
+                                // The match is exact and case-sensitive against the column's
+                                // Name, not its HeaderText.
+                                if (Columns[vCol].Name == vTable.Rows[vRow]["colName"].ToString().Trim())
                                 {
-                                    // The match is exact and case-sensitive against the column's
-                                    // Name, not its HeaderText.
-                                    if (Operators.CompareString(Columns[vCol].Name, vTable.Rows[vRow]["colName"].ToString().Trim(), false) == 0)
+                                    Columns[vCol].HeaderText = Conversions.ToString(vTable.Rows[vRow]["colText"]);
+                                    // colWidth must be numeric text, such as "120" becoming
+                                    // 120. A failure here jumps to the outer catch. Columns
+                                    // handled earlier keep their new settings, and later
+                                    // columns stay untouched.
+                                    Columns[vCol].Width = Conversions.ToInteger(vTable.Rows[vRow]["colWidth"]);
+                                    Columns[vCol].Visible = Conversions.ToBoolean(vTable.Rows[vRow]["colVisible"]);
+                                    Columns[vCol].ReadOnly = Conversions.ToBoolean(vTable.Rows[vRow]["colReadOnly"]);
+                                    // A true flag maps to NotSet, which lets the column follow
+                                    // the grid's own setting. Only a false flag forces the
+                                    // column to be non-resizable.
+                                    if (Conversions.ToBoolean(vTable.Rows[vRow]["colResizable"]))
                                     {
-                                        Columns[vCol].HeaderText = Conversions.ToString(vTable.Rows[vRow]["colText"]);
-                                        // colWidth must be numeric text, such as "120" becoming
-                                        // 120. A failure here jumps to the outer catch. Columns
-                                        // handled earlier keep their new settings, and later
-                                        // columns stay untouched.
-                                        Columns[vCol].Width = Conversions.ToInteger(vTable.Rows[vRow]["colWidth"]);
-                                        Columns[vCol].Visible = Conversions.ToBoolean(vTable.Rows[vRow]["colVisible"]);
-                                        Columns[vCol].ReadOnly = Conversions.ToBoolean(vTable.Rows[vRow]["colReadOnly"]);
-                                        // A true flag maps to NotSet, which lets the column follow
-                                        // the grid's own setting. Only a false flag forces the
-                                        // column to be non-resizable.
-                                        if (Conversions.ToBoolean(vTable.Rows[vRow]["colResizable"]))
-                                        {
-                                            Columns[vCol].Resizable = DataGridViewTriState.NotSet;
-                                        }
-                                        else
-                                        {
-                                            Columns[vCol].Resizable = DataGridViewTriState.False;
-                                        }
-
-                                        if (Conversions.ToBoolean(vTable.Rows[vRow]["colSortMode"]))
-                                        {
-                                            Columns[vCol].SortMode = DataGridViewColumnSortMode.Automatic;
-                                        }
-                                        else
-                                        {
-                                            Columns[vCol].SortMode = DataGridViewColumnSortMode.NotSortable;
-                                        }
-
-                                        // Alignment names are compared case-sensitively against
-                                        // the DataGridViewContentAlignment names. Any other text,
-                                        // including different casing, leaves the column's current
-                                        // alignment unchanged.
-                                        switch (vTable.Rows[vRow]["colAlignment"])
-                                        {
-
-                                            case object _ when Operators.ConditionalCompareObjectEqual(vTable.Rows[vRow]["colAlignment"], "NotSet", false):
-                                                {
-                                                    Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.NotSet;
-                                                    break;
-                                                }
-
-                                            case object _ when Operators.ConditionalCompareObjectEqual(vTable.Rows[vRow]["colAlignment"], "BottomCenter", false):
-                                                {
-                                                    Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter;
-                                                    break;
-                                                }
-
-                                            case object _ when Operators.ConditionalCompareObjectEqual(vTable.Rows[vRow]["colAlignment"], "BottomLeft", false):
-                                                {
-                                                    Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomLeft;
-                                                    break;
-                                                }
-
-                                            case object _ when Operators.ConditionalCompareObjectEqual(vTable.Rows[vRow]["colAlignment"], "BottomRight", false):
-                                                {
-                                                    Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight;
-                                                    break;
-                                                }
-
-                                            case object _ when Operators.ConditionalCompareObjectEqual(vTable.Rows[vRow]["colAlignment"], "MiddleCenter", false):
-                                                {
-                                                    Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter;
-                                                    break;
-                                                }
-
-                                            case object _ when Operators.ConditionalCompareObjectEqual(vTable.Rows[vRow]["colAlignment"], "MiddleLeft", false):
-                                                {
-                                                    Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft;
-                                                    break;
-                                                }
-
-                                            case object _ when Operators.ConditionalCompareObjectEqual(vTable.Rows[vRow]["colAlignment"], "MiddleRight", false):
-                                                {
-                                                    Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight;
-                                                    break;
-                                                }
-
-                                            case object _ when Operators.ConditionalCompareObjectEqual(vTable.Rows[vRow]["colAlignment"], "TopCenter", false):
-                                                {
-                                                    Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.TopCenter;
-                                                    break;
-                                                }
-
-                                            case object _ when Operators.ConditionalCompareObjectEqual(vTable.Rows[vRow]["colAlignment"], "TopLeft", false):
-                                                {
-                                                    Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.TopLeft;
-                                                    break;
-                                                }
-
-                                            case object _ when Operators.ConditionalCompareObjectEqual(vTable.Rows[vRow]["colAlignment"], "TopRight", false):
-                                                {
-                                                    Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.TopRight;
-                                                    break;
-                                                }
-                                        }
-                                        // Only the first matching row is applied to a column. With
-                                        // duplicate colName entries, the earliest one in the
-                                        // sorted table wins and later ones are ignored.
-                                        break;
+                                        Columns[vCol].Resizable = DataGridViewTriState.NotSet;
                                     }
+                                    else
+                                    {
+                                        Columns[vCol].Resizable = DataGridViewTriState.False;
+                                    }
+
+                                    if (Conversions.ToBoolean(vTable.Rows[vRow]["colSortMode"]))
+                                    {
+                                        Columns[vCol].SortMode = DataGridViewColumnSortMode.Automatic;
+                                    }
+                                    else
+                                    {
+                                        Columns[vCol].SortMode = DataGridViewColumnSortMode.NotSortable;
+                                    }
+
+                                    // Alignment names are compared case-sensitively against
+                                    // the DataGridViewContentAlignment names. Any other text,
+                                    // including different casing, leaves the column's current
+                                    // alignment unchanged.
+                                    switch (vTable.Rows[vRow]["colAlignment"].ToString())
+                                    {
+
+                                        case "NotSet":
+                                            {
+                                                Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.NotSet;
+                                                break;
+                                            }
+
+                                        case "BottomCenter":
+                                            {
+                                                Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomCenter;
+                                                break;
+                                            }
+
+                                        case "BottomLeft":
+                                            {
+                                                Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomLeft;
+                                                break;
+                                            }
+
+                                        case "BottomRight":
+                                            {
+                                                Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight;
+                                                break;
+                                            }
+
+                                        case "MiddleCenter":
+                                            {
+                                                Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter;
+                                                break;
+                                            }
+
+                                        case "MiddleLeft":
+                                            {
+                                                Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft;
+                                                break;
+                                            }
+
+                                        case "MiddleRight":
+                                            {
+                                                Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight;
+                                                break;
+                                            }
+
+                                        case "TopCenter":
+                                            {
+                                                Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.TopCenter;
+                                                break;
+                                            }
+
+                                        case "TopLeft":
+                                            {
+                                                Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.TopLeft;
+                                                break;
+                                            }
+
+                                        case "TopRight":
+                                            {
+                                                Columns[vCol].DefaultCellStyle.Alignment = DataGridViewContentAlignment.TopRight;
+                                                break;
+                                            }
+                                    }
+                                    // Only the first matching row is applied to a column. With
+                                    // duplicate colName entries, the earliest one in the
+                                    // sorted table wins and later ones are ignored.
+                                    break;
                                 }
                             }
-
                         }
                     }
                 }
@@ -270,7 +260,7 @@ namespace ZenvaVex.CustomControl
                 // grid has no columns. Only an exception during applying leaves the result false.
                 blnReturn = true;
             }
-            catch (Exception ex)
+            catch (Exception)
             {
             }
 
