@@ -30,7 +30,7 @@ Partial Class frmViewer
         Me.txtText = New ZenvaVex.CustomControl.cctTextBox()
         Me.colAlignment = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.cmdAdd = New System.Windows.Forms.Button()
-        Me.lblSQLiteDbFile = New System.Windows.Forms.Label()
+        Me.lblFileName = New System.Windows.Forms.Label()
         Me.cmdGuide = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.colWidth = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -124,14 +124,14 @@ Partial Class frmViewer
         Me.cmdAdd.Text = "新規作成"
         Me.cmdAdd.UseVisualStyleBackColor = True
         '
-        'lblSQLiteDbFile
+        'lblFileName
         '
-        Me.lblSQLiteDbFile.AutoSize = True
-        Me.lblSQLiteDbFile.Location = New System.Drawing.Point(124, 12)
-        Me.lblSQLiteDbFile.Name = "lblSQLiteDbFile"
-        Me.lblSQLiteDbFile.Size = New System.Drawing.Size(231, 13)
-        Me.lblSQLiteDbFile.TabIndex = 23
-        Me.lblSQLiteDbFile.Text = "[←ファイル名を指定してください]"
+        Me.lblFileName.AutoSize = True
+        Me.lblFileName.Location = New System.Drawing.Point(124, 12)
+        Me.lblFileName.Name = "lblFileName"
+        Me.lblFileName.Size = New System.Drawing.Size(231, 13)
+        Me.lblFileName.TabIndex = 23
+        Me.lblFileName.Text = "[←ファイル名を指定してください]"
         '
         'cmdGuide
         '
@@ -286,7 +286,7 @@ Partial Class frmViewer
         Me.ClientSize = New System.Drawing.Size(760, 411)
         Me.Controls.Add(Me.txtText)
         Me.Controls.Add(Me.cmdAdd)
-        Me.Controls.Add(Me.lblSQLiteDbFile)
+        Me.Controls.Add(Me.lblFileName)
         Me.Controls.Add(Me.cmdGuide)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.txtName)
@@ -313,7 +313,7 @@ Partial Class frmViewer
     Friend WithEvents txtText As ZenvaVex.CustomControl.cctTextBox
     Friend WithEvents colAlignment As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents cmdAdd As System.Windows.Forms.Button
-    Friend WithEvents lblSQLiteDbFile As System.Windows.Forms.Label
+    Friend WithEvents lblFileName As System.Windows.Forms.Label
     Friend WithEvents cmdGuide As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents colWidth As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -136,7 +136,7 @@ Public Class frmViewer
                         End If
                     End If
 
-                    Me.lblSQLiteDbFile.Text = strFilePath
+                    Me.lblFileName.Text = strFilePath
 
                     Call Me.msub_getData()
 
@@ -176,9 +176,9 @@ Public Class frmViewer
 
         ' This text is the "no file chosen" marker. It must match the label text set in the
         ' designer exactly, and cmdAdd_Click and cmdEdit_Click compare against it too.
-        If Me.lblSQLiteDbFile.Text.Trim <> "[←ファイル名を指定してください]" Then
+        If Me.lblFileName.Text.Trim <> "[←ファイル名を指定してください]" Then
 
-            Dim dt As System.Data.DataTable = mfnc_objInitializeFileName(Me.lblSQLiteDbFile.Text)
+            Dim dt As System.Data.DataTable = mfnc_objInitializeFileName(Me.lblFileName.Text)
 
             If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
 
@@ -233,7 +233,7 @@ Public Class frmViewer
 
         Try
 
-            Dim xmlDocument As XDocument = XDocument.Load(Me.lblSQLiteDbFile.Text)
+            Dim xmlDocument As XDocument = XDocument.Load(Me.lblFileName.Text)
 
             ' This query is deferred. Count and ElementAtOrDefault each run it again over the
             ' loaded document.
@@ -249,7 +249,7 @@ Public Class frmViewer
                 ' Only the first match is removed. Any other entry with the same colName stays in
                 ' the file.
                 objExec.ElementAtOrDefault(0).Remove()
-                xmlDocument.Save(Me.lblSQLiteDbFile.Text.Trim)
+                xmlDocument.Save(Me.lblFileName.Text.Trim)
 
                 blnResult = True
 
@@ -310,10 +310,10 @@ Public Class frmViewer
     ''' <remarks></remarks>
     Private Sub cmdAdd_Click(sender As System.Object, e As System.EventArgs) Handles cmdAdd.Click
 
-        If Me.lblSQLiteDbFile.Text.Trim <> "[←ファイル名を指定してください]" Then
+        If Me.lblFileName.Text.Trim <> "[←ファイル名を指定してください]" Then
 
             ' Passing Nothing instead of a grid row is the only difference from cmdEdit_Click.
-            Using objEditor As New frmEditor(Me.lblSQLiteDbFile.Text, Nothing)
+            Using objEditor As New frmEditor(Me.lblFileName.Text, Nothing)
 
                 ' The grid is reloaded only when the editor closes with OK.
                 If objEditor.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -355,11 +355,11 @@ Public Class frmViewer
     ''' <remarks></remarks>
     Private Sub cmdEdit_Click(sender As System.Object, e As System.EventArgs) Handles cmdEdit.Click
 
-        If Me.lblSQLiteDbFile.Text.Trim <> "[←ファイル名を指定してください]" Then
+        If Me.lblFileName.Text.Trim <> "[←ファイル名を指定してください]" Then
 
             If Me.DataGridView1.SelectedRows.Count > 0 Then
 
-                Using objEditor As New frmEditor(Me.lblSQLiteDbFile.Text, Me.DataGridView1.SelectedRows.Item(0))
+                Using objEditor As New frmEditor(Me.lblFileName.Text, Me.DataGridView1.SelectedRows.Item(0))
 
                     If objEditor.ShowDialog = Windows.Forms.DialogResult.OK Then
 

@@ -74,7 +74,7 @@ Module Ui
     Function Viewer(path As String) As frmViewer
         Dim form As New frmViewer()
         form.Show()
-        Ctl(Of Label)(form, "lblSQLiteDbFile").Text = path
+        Ctl(Of Label)(form, "lblFileName").Text = path
         Return form
     End Function
 
