@@ -53,7 +53,7 @@ Public Class frmEditor
             chkSortMode.Checked = CBool(objRow.Cells(7).Value)
 
         Else
-            txtWidth.Value = CStr(100)
+            txtWidth.Value = "100"
 
         End If
     End Sub

@@ -40,13 +40,13 @@ Public Class frmViewer
                 Dim objRow As DataRow
                 objRow = objDataTable.NewRow()
 
-                objRow(0) = element.Element(cstr_colName).Value.ToString.Trim
-                objRow(1) = element.Element(cstr_colText).Value.ToString.Trim
-                objRow(2) = element.Element(cstr_colWidth).Value.ToString.Trim
+                objRow(0) = element.Element(cstr_colName).Value.Trim
+                objRow(1) = element.Element(cstr_colText).Value.Trim
+                objRow(2) = element.Element(cstr_colWidth).Value.Trim
                 ' Position, not the DataTable column name, decides where each value lands.
                 ' msub_getData copies by index into the grid, whose order is name, text, width,
                 ' alignment, then the four flags.
-                objRow(3) = element.Element(cstr_colAlignment).Value.ToString.Trim
+                objRow(3) = element.Element(cstr_colAlignment).Value.Trim
                 objRow(4) = mfnc_blnChange(element.Element(cstr_colVisible).Value)
                 objRow(5) = mfnc_blnChange(element.Element(cstr_colReadOnly).Value)
                 objRow(6) = mfnc_blnChange(element.Element(cstr_colResizable).Value)
@@ -83,8 +83,8 @@ Public Class frmViewer
             ' Empty or "0" gives False, and any other text gives True. For example, " 0 " gives
             ' False, while "1" and "false" both give True. A Nothing value throws and is caught,
             ' leaving False.
-            If (strValue.ToString.Trim.Length > 0) AndAlso
-                (strValue.ToString.Trim <> "0") Then
+            If (strValue.Trim.Length > 0) AndAlso
+                (strValue.Trim <> "0") Then
                 blnReturn = True
             End If
 
@@ -123,7 +123,7 @@ Public Class frmViewer
 
                 If (.ShowDialog() = DialogResult.OK) Then
 
-                    Dim strFilePath As String = .FileName.ToString.Trim
+                    Dim strFilePath As String = .FileName.Trim
                     Dim msgResult As MsgBoxResult
 
                     ' Answering Yes writes nothing here. Only the label records the choice, so the
@@ -284,7 +284,7 @@ Public Class frmViewer
 
             Dim strBuff As String = ""
             Dim strColName As String = Me.DataGridView1.SelectedRows.Item(0).Cells(0).Value.ToString.Trim
-            strBuff = Me.DataGridView1.SelectedRows.Item(0).Cells(0).Value.ToString.Trim & " を削除します。" + Chr(13) + Chr(10) + "よろしいですか？"
+            strBuff = Me.DataGridView1.SelectedRows.Item(0).Cells(0).Value.ToString.Trim & " を削除します。" + vbCrLf + "よろしいですか？"
             If MsgBox(strBuff, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.Yes Then
 
                 ' On failure the grid is not reloaded and keeps its current rows.
